@@ -45,3 +45,18 @@ Namespace My
         End Property
     End Class
 End Namespace
+
+Namespace My
+
+    <Global.Microsoft.VisualBasic.HideModuleNameAttribute(), _
+     Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+     Global.System.Runtime.CompilerServices.CompilerGeneratedAttribute()> _
+    Friend Module MySettingsProperty
+
+        Friend ReadOnly Property Settings() As Global.NewbieIDE.My.MySettings
+            Get
+                Return Global.NewbieIDE.My.MySettings.Default
+            End Get
+        End Property
+    End Module
+End Namespace

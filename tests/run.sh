@@ -1,0 +1,26 @@
+#!/usr/bin/env bash
+# Installs what a fresh machine lacks (Mono, Xvfb, g++), builds the tests, lays them out as the
+# installed program under run/tests/C:/NewbieIDE/ (so that Application.StartupPath is that folder) and
+# runs them under Mono and Xvfb, the way start.sh runs the program.
+set -eu
+root=$(cd "$(dirname "$0")/.." && pwd)
+missing=()
+command -v mono >/dev/null || missing+=(mono-complete)
+command -v xvfb-run >/dev/null || missing+=(xvfb)
+command -v xauth >/dev/null || missing+=(xauth)
+command -v g++ >/dev/null || missing+=(g++)
+if [ ${#missing[@]} -gt 0 ]; then
+  apt-get update -qq
+  DEBIAN_FRONTEND=noninteractive apt-get install -y -qq "${missing[@]}" >/dev/null
+fi
+dotnet build "$root/tests/NewbieIDE.Tests.vbproj" -nologo -v quiet
+program="$root/run/tests/C:/NewbieIDE"
+rm -rf "$root/run/tests"
+bash "$root/layout.sh" "$root/tests/bin/Debug/net48" "$program"
+cd "$root/run/tests"
+export MONO_IOMAP=all PATH="$root/stubs/console_runner:$PATH"
+status=0
+xvfb-run -a mono "$program/NewbieIDE.Tests.exe" -noColor -noLogo -parallelMode none | tee output.txt || status=$?
+sed -n 's/.*Total: \([0-9]*\), Errors: \([0-9]*\), Failed: \([0-9]*\), Skipped: \([0-9]*\).*/\1 \2 \3 \4/p' output.txt |
+  while read -r total errors failed skipped; do echo "tests: $((total - failed - skipped)) passed, $failed failed"; done
+exit $status
