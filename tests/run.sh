@@ -2,7 +2,7 @@
 # Installs what a fresh machine lacks (Mono, Xvfb, g++), builds the tests, lays them out as the
 # installed program under run/tests/C:/NewbieIDE/ (so that Application.StartupPath is that folder) and
 # runs them under Mono and Xvfb, the way start.sh runs the program.
-set -eu
+set -euo pipefail
 root=$(cd "$(dirname "$0")/.." && pwd)
 missing=()
 command -v mono >/dev/null || missing+=(mono-complete)
