@@ -113,9 +113,11 @@ Public Class EditorTests
     Public Sub TheStatusBarFollowsTheCaretAndTheMarginTheLineCount()
         Dim form As frmMain = ShowMain()
         Dim text As ScintillaNET.Scintilla = Editor(form)
-        text.CurrentPos = text.Lines(5).StartPosition + 4
-        Assert.Equal("Line: 6", form.lbStatusLine.Text)
+        text.CurrentPos = text.TextLength
+        Type(text, Keys.Up, Keys.Up, "//Z")
+        Assert.Equal("Line: 5", form.lbStatusLine.Text)
         Assert.Equal("Col: 5", form.lbStatusCol.Text)
+        Assert.Equal("{//Z" & vbCrLf, text.Lines(4).Text)
         Dim narrow As Integer = text.Margins(0).Width
         text.Text = String.Join(vbCrLf, Enumerable.Repeat("x", 100))
         Assert.True(text.Margins(0).Width > narrow)

@@ -72,6 +72,20 @@ Module Ui
         target.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(target, {e})
     End Sub
 
+    ''' <summary>Hands keys, and the characters of strings, to a control's window procedure, as the keyboard does.</summary>
+    Public Sub Type(ByVal target As Control, ByVal ParamArray keys() As Object)
+        Dim windowProcedure As MethodInfo = GetType(Control).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance)
+        For Each key As Object In keys
+            If TypeOf key Is Keys Then
+                windowProcedure.Invoke(target, {Message.Create(target.Handle, &H100, New IntPtr(CInt(key)), IntPtr.Zero)}) ' WM_KEYDOWN
+            Else
+                For Each c As Char In CStr(key)
+                    windowProcedure.Invoke(target, {Message.Create(target.Handle, &H102, New IntPtr(AscW(c)), IntPtr.Zero)}) ' WM_CHAR
+                Next
+            End If
+        Next
+    End Sub
+
     Public Sub Drop(ByVal form As frmMain, ByVal ParamArray files() As String)
         Raise(form, "OnDragDrop", New DragEventArgs(New DataObject(DataFormats.FileDrop, files), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
     End Sub

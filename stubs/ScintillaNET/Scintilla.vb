@@ -63,6 +63,17 @@ Public Class Scintilla
         End Get
     End Property
 
+    ''' <summary>With nothing selected, a caret that Mono's keys put between a CR and its LF goes before the CR.</summary>
+    Protected Overrides Sub OnSelectionChanged(ByVal e As EventArgs)
+        Dim text As String = MyBase.Text
+        Dim caret As Integer = SelectionStart
+        If SelectedText = "" AndAlso caret > 0 AndAlso caret < text.Length AndAlso text(caret - 1) = vbCr AndAlso text(caret) = vbLf Then
+            [Select](caret - 1, 0)
+            Exit Sub
+        End If
+        MyBase.OnSelectionChanged(e)
+    End Sub
+
     Protected Overrides Sub OnTextChanged(ByVal e As EventArgs)
         Dim oldText As String = currentText
         currentText = MyBase.Text
