@@ -546,13 +546,13 @@ Partial Class frmMain
         '
         Me.menuBuild.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.menuBuildSub, Me.menuBuildAndRun, Me.ToolStripMenuItem1, Me.menuLinkWindow})
         Me.menuBuild.Name = "menuBuild"
-        Me.menuBuild.ShortcutKeys = System.Windows.Forms.Keys.F11
         Me.menuBuild.Size = New System.Drawing.Size(46, 20)
         Me.menuBuild.Text = "Build"
         '
         'menuBuildSub
         '
         Me.menuBuildSub.Name = "menuBuildSub"
+        Me.menuBuildSub.ShortcutKeys = System.Windows.Forms.Keys.F11
         Me.menuBuildSub.Size = New System.Drawing.Size(208, 22)
         Me.menuBuildSub.Text = "Build"
         '
