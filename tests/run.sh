@@ -4,15 +4,7 @@
 # runs them under Mono and Xvfb, the way start.sh runs the program.
 set -euo pipefail
 root=$(cd "$(dirname "$0")/.." && pwd)
-missing=()
-command -v mono >/dev/null || missing+=(mono-complete)
-command -v xvfb-run >/dev/null || missing+=(xvfb)
-command -v xauth >/dev/null || missing+=(xauth)
-command -v g++ >/dev/null || missing+=(g++)
-if [ ${#missing[@]} -gt 0 ]; then
-  apt-get update -qq
-  DEBIAN_FRONTEND=noninteractive apt-get install -y -qq "${missing[@]}" >/dev/null
-fi
+bash "$root/prerequisites.sh"
 dotnet build "$root/tests/NewbieIDE.Tests.vbproj" -nologo -v quiet
 program="$root/run/tests/C:/NewbieIDE"
 rm -rf "$root/run/tests"
