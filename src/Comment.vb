@@ -7,7 +7,8 @@ Public Class Comment
 
     ''' <summary>
     ''' Comments the line where the selection starts, putting the marker right after the
-    ''' indentation. The caret moves by the inserted length only when isTypePosBefor is False.
+    ''' indentation. The caret moves by the inserted length only when isTypePosBefor is False,
+    ''' that is when it does not lie inside the indentation.
     ''' </summary>
     Public Shared Sub SingleLineComment(ByVal editor As Scintilla)
         Dim line As Line
@@ -16,16 +17,16 @@ Public Class Comment
 
         line = editor.Selection.Range.StartingLine
         pos = editor.CurrentPos
-        isTypePosBefor = (line.SelectionStartPosition + line.Indentation) < pos
+        isTypePosBefor = pos < (line.StartPosition + IndentLength(line))
 
         ' A line that already starts with "//" gets "//" with no space, so one uncomment step
         ' removes it again. Both branches trim trailing whitespace.
-        If line.Indentation + 2 < line.Length AndAlso line.Text.Substring(line.Indentation, 2) = "//" Then
-            line.Text = line.Text.Substring(0, line.Indentation) & "//" & line.Text.Substring(line.Indentation).TrimEnd()
+        If IndentLength(line) + 2 < line.Length AndAlso line.Text.Substring(IndentLength(line), 2) = "//" Then
+            line.Text = line.Text.Substring(0, IndentLength(line)) & "//" & line.Text.Substring(IndentLength(line)).TrimEnd()
 
             pos += (If(isTypePosBefor, 0, 2))
         Else
-            line.Text = line.Text.Substring(0, line.Indentation) & "// " & line.Text.Substring(line.Indentation).TrimEnd()
+            line.Text = line.Text.Substring(0, IndentLength(line)) & "// " & line.Text.Substring(IndentLength(line)).TrimEnd()
 
             pos += (If(isTypePosBefor, 0, 3))
         End If
@@ -48,10 +49,10 @@ Public Class Comment
         start_line = editor.Selection.Range.StartingLine
         end_line = editor.Selection.Range.EndingLine
 
-        ' Smallest indentation in the range. Markers go in at this column so they line up.
+        ' Smallest indentation in the range, in characters. Markers go in after it so they line up.
         For i As Integer = start_line.Number To end_line.Number
-            If editor.Lines(i).Indentation < min_indent Then
-                min_indent = editor.Lines(i).Indentation
+            If IndentLength(editor.Lines(i)) < min_indent Then
+                min_indent = IndentLength(editor.Lines(i))
             End If
         Next
 
@@ -62,8 +63,8 @@ Public Class Comment
         ' The start only moves when it lies past the first line's indentation. The same amount is
         ' taken off length because the loop below adds it back for the first line. Example: length
         ' 10 over two plain lines gives 10 - 3 + 3 + 3 = 13.
-        If start_line.StartPosition + start_line.Indentation < start Then
-            If start_line.Indentation + 2 < start_line.Length AndAlso start_line.Text.Substring(start_line.Indentation, 2) = "//" Then
+        If start_line.StartPosition + IndentLength(start_line) < start Then
+            If IndentLength(start_line) + 2 < start_line.Length AndAlso start_line.Text.Substring(IndentLength(start_line), 2) = "//" Then
                 start += 2
                 length -= 2
             Else
@@ -73,7 +74,7 @@ Public Class Comment
         End If
 
         For i As Integer = start_line.Number To end_line.Number
-            If editor.Lines(i).Indentation + 2 < editor.Lines(i).Length AndAlso editor.Lines(i).Text.Substring(editor.Lines(i).Indentation, 2) = "//" Then
+            If IndentLength(editor.Lines(i)) + 2 < editor.Lines(i).Length AndAlso editor.Lines(i).Text.Substring(IndentLength(editor.Lines(i)), 2) = "//" Then
                 code &= editor.Lines(i).Text.Substring(0, min_indent) & "//" & editor.Lines(i).Text.Substring(min_indent)
                 length += 2
             Else
@@ -93,16 +94,23 @@ Public Class Comment
     End Sub
 
     ''' <summary>
+    ''' The indentation in characters. Line.Indentation counts columns, and a tab spans several.
+    ''' </summary>
+    Private Shared Function IndentLength(ByVal line As Line) As Integer
+        Return line.Text.Length - line.Text.TrimStart(" "c, ControlChars.Tab).Length
+    End Function
+
+    ''' <summary>
     ''' Same caret rule as SingleLineUncomment. A position outside the line or before its
     ''' indentation stays as it is, one inside the marker snaps to the marker's start, and one after
     ''' it moves left by the marker's length.
     ''' </summary>
     Private Shared Function AdjustCaretUncommentLine(ByVal line As Line, ByVal position As Integer, ByVal type As String) As Integer
         If position >= line.StartPosition And position <= line.EndPosition Then
-            If position < line.StartPosition + line.Indentation Then
+            If position < line.StartPosition + IndentLength(line) Then
                 ' no adjustment
-            ElseIf position < line.StartPosition + line.Indentation + type.Length Then
-                position = line.StartPosition + line.Indentation
+            ElseIf position < line.StartPosition + IndentLength(line) + type.Length Then
+                position = line.StartPosition + IndentLength(line)
             Else
                 position -= type.Length
             End If
@@ -118,9 +126,9 @@ Public Class Comment
     ''' be followed by more of the line. Returns "" when there is no marker.
     ''' </summary>
     Private Shared Function GetLineCommentType(ByVal line As Line) As String
-        If line.Indentation + 3 < line.Length AndAlso line.Text.Substring(line.Indentation, 3) = "// " Then
+        If IndentLength(line) + 3 < line.Length AndAlso line.Text.Substring(IndentLength(line), 3) = "// " Then
             Return "// "
-        ElseIf line.Indentation + 2 < line.Length AndAlso line.Text.Substring(line.Indentation, 2) = "//" Then
+        ElseIf IndentLength(line) + 2 < line.Length AndAlso line.Text.Substring(IndentLength(line), 2) = "//" Then
             Return "//"
         End If
 
@@ -139,15 +147,15 @@ Public Class Comment
         Select Case type
             Case "//", "// "
                 ' Worked out before line.Text changes, because it uses the line's old positions.
-                If pos < line.StartPosition + line.Indentation Then
+                If pos < line.StartPosition + IndentLength(line) Then
                     ' no adjustment
-                ElseIf pos < line.StartPosition + line.Indentation + type.Length Then
-                    pos = line.StartPosition + line.Indentation
+                ElseIf pos < line.StartPosition + IndentLength(line) + type.Length Then
+                    pos = line.StartPosition + IndentLength(line)
                 Else
                     pos -= type.Length
                 End If
 
-                line.Text = line.Text.Substring(0, line.Indentation) & line.Text.Substring(line.Indentation + type.Length).TrimEnd()
+                line.Text = line.Text.Substring(0, IndentLength(line)) & line.Text.Substring(IndentLength(line) + type.Length).TrimEnd()
 
             Case Else
                 ' Do nothing
@@ -179,11 +187,11 @@ Public Class Comment
                 ' distance moved. A start past the marker shifts by the marker's length. The loop
                 ' then takes the first line's marker off again, so a start after "// " with length
                 ' 20 over two commented lines gives 20 + 3 - 3 - 3 = 17.
-                If start < start_line.StartPosition + start_line.Indentation Then
+                If start < start_line.StartPosition + IndentLength(start_line) Then
                     ' no adjustment
-                ElseIf start < start_line.StartPosition + start_line.Indentation + type.Length Then
+                ElseIf start < start_line.StartPosition + IndentLength(start_line) + type.Length Then
                     Dim old_start As Integer
-                    old_start = start - (start_line.StartPosition + start_line.Indentation)
+                    old_start = start - (start_line.StartPosition + IndentLength(start_line))
                     start -= old_start
                     length += old_start
                 Else
@@ -202,7 +210,7 @@ Public Class Comment
             Select Case type
                 Case "//", "// "
                     length -= type.Length
-                    code &= line.Text.Substring(0, line.Indentation) & line.Text.Substring(line.Indentation + type.Length)
+                    code &= line.Text.Substring(0, IndentLength(line)) & line.Text.Substring(IndentLength(line) + type.Length)
 
                 Case ""
                     code += line.Text

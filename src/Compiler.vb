@@ -34,6 +34,7 @@ Public Class Compiler
         r.Raw = prc.StandardError.ReadToEnd()
         prc.WaitForExit()
         r.ExitCode = prc.ExitCode
+        prc.Dispose()
         r.Errors = ErrorAnalyzer.GetErrorMessages(r.Raw)
         r.Output = output
 

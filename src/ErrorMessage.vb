@@ -21,6 +21,9 @@ Public Class ErrorAnalyzer
                         e.ErrorType = ErrorType.ErrorMsg
                     Case "warning"
                         e.ErrorType = ErrorType.WarningMsg
+                    Case "note"
+                        ' A note only explains the error or warning before it, so it is not listed.
+                        Continue For
                 End Select
                 ' Rejoins the remaining parts, since the message text may itself contain colons.
                 e.Message = String.Join(":", d, 5, d.Length - 5)

@@ -6,6 +6,7 @@ Public Class RunProcess
     Dim _mingwPath As String
     Public Event Exited()
     Dim prc As Process = Nothing
+    Dim prcLock As New Object
     Dim _isAlive As Boolean = False
     Private Delegate Sub RaiseExitedEventDelegate()
     Private RaiseExitedEventInvoke As New RaiseExitedEventDelegate(AddressOf RaiseExitedEvent)
@@ -46,12 +47,15 @@ Public Class RunProcess
     End Function
 
     ''' <summary>
-    ''' Only kills the process. The cleanup is done by ProcessExited.
+    ''' Only kills the process. The cleanup is done by ProcessExited, which takes the same lock, so
+    ''' the process is not disposed between the check and the kill.
     ''' </summary>
     Public Sub StopProcess()
-        If Not prc Is Nothing Then
-            prc.Kill()
-        End If
+        SyncLock prcLock
+            If Not prc Is Nothing AndAlso Not prc.HasExited Then
+                prc.Kill()
+            End If
+        End SyncLock
     End Sub
 
     ''' <summary>
@@ -59,10 +63,12 @@ Public Class RunProcess
     ''' thread.
     ''' </summary>
     Private Sub ProcessExited(ByVal sender As Object, ByVal e As System.EventArgs)
-        RemoveHandler prc.Exited, AddressOf ProcessExited
-        prc.Dispose()
-        prc = Nothing
-        _isAlive = False
+        SyncLock prcLock
+            RemoveHandler prc.Exited, AddressOf ProcessExited
+            prc.Dispose()
+            prc = Nothing
+            _isAlive = False
+        End SyncLock
 
         Parent.Invoke(RaiseExitedEventInvoke)
     End Sub

@@ -156,18 +156,22 @@ Public Class frmMain
     Private Sub menuSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuSave.Click, tsbSave.Click
         Dim editor As frmEditor = tabManager.GetSelectedEditor
         If editor IsNot Nothing Then
-            ' An empty full path marks a tab that was never saved. Cancelling the dialog leaves
-            ' the tab untouched.
+            ' An empty full path marks a tab that was never saved. Cancelling the dialog, or a
+            ' failed write, leaves the tab untouched.
             If editor.fullFileName = "" Then
                 Dim sfd As New SaveFileDialog
                 If sfd.ShowDialog = Windows.Forms.DialogResult.OK Then
-                    System.IO.File.WriteAllText(sfd.FileName, editor.txtCode.Text)
-                    Dim foo As System.IO.FileInfo = New System.IO.FileInfo(sfd.FileName)
-                    Dim rfn As String = foo.Name
-                    tcEditor.SelectedTab.Text = rfn
-                    editor.fileName = rfn
-                    editor.fullFileName = sfd.FileName
-                    editor.SetFileChange(False)
+                    Try
+                        System.IO.File.WriteAllText(sfd.FileName, editor.txtCode.Text)
+                        Dim foo As System.IO.FileInfo = New System.IO.FileInfo(sfd.FileName)
+                        Dim rfn As String = foo.Name
+                        tcEditor.SelectedTab.Text = rfn
+                        editor.fileName = rfn
+                        editor.fullFileName = sfd.FileName
+                        editor.SetFileChange(False)
+                    Catch ex As Exception
+                        MsgBox(ex.Message, MsgBoxStyle.Critical)
+                    End Try
                 End If
             Else
                 ' If the write fails, the message is shown and the changed flag stays set.
@@ -187,13 +191,18 @@ Public Class frmMain
         If editor IsNot Nothing Then
             Dim sfd As New SaveFileDialog
             If sfd.ShowDialog = Windows.Forms.DialogResult.OK Then
-                System.IO.File.WriteAllText(sfd.FileName, editor.txtCode.Text)
-                Dim foo As System.IO.FileInfo = New System.IO.FileInfo(sfd.FileName)
-                Dim rfn As String = foo.Name
-                tcEditor.SelectedTab.Text = rfn
-                editor.fileName = rfn
-                editor.fullFileName = sfd.FileName
-                editor.isChanged = False
+                ' As in Save, a failed write shows its message and leaves the tab untouched.
+                Try
+                    System.IO.File.WriteAllText(sfd.FileName, editor.txtCode.Text)
+                    Dim foo As System.IO.FileInfo = New System.IO.FileInfo(sfd.FileName)
+                    Dim rfn As String = foo.Name
+                    tcEditor.SelectedTab.Text = rfn
+                    editor.fileName = rfn
+                    editor.fullFileName = sfd.FileName
+                    editor.isChanged = False
+                Catch ex As Exception
+                    MsgBox(ex.Message, MsgBoxStyle.Critical)
+                End Try
             End If
         End If
     End Sub
@@ -332,6 +341,9 @@ Public Class frmMain
                 Select Case MsgBox(msg, MsgBoxStyle.AbortRetryIgnore Or MsgBoxStyle.Information Or MsgBoxStyle.OkCancel)
                     Case MsgBoxResult.Yes
                         menuSave_Click(Nothing, Nothing)
+                        ' A cancelled save dialog or a failed write leaves the tab changed: it
+                        ' stays open, as with Cancel.
+                        If editor.isChanged Then Return False
                         RemoveTab(tab)
                         Return True
                     Case MsgBoxResult.No
@@ -587,10 +599,9 @@ Public Class frmMain
 
     Public Sub HandleCommandLine(ByVal commandLine() As String)
         If commandLine.Count > 0 Then
-            ' Only the first argument is considered, and surrounding quotes are trimmed before the
-            ' existence check.
+            ' Only the first argument is considered, and surrounding quotes are trimmed from it.
             If System.IO.File.Exists(commandLine(0).Trim(""""c)) Then
-                OpenFiles(New String() {commandLine(0)})
+                OpenFiles(New String() {commandLine(0).Trim(""""c)})
                 Me.Activate()
             End If
         End If

@@ -81,6 +81,7 @@ Public Class BuildTests
             "C:\src\main.cpp:3:13: error: expected ':' before 'x'",
             "    3 |     a ? b : c : d : e",
             "C:\src\main.cpp:4:9: warning: unused variable 'a' [-Wunused-variable]",
+            "C:\src\main.cpp:1:5: note: 'a' declared here",
             "C:\src\main.cpp:x:9: error: not a line",
             ""})
         Dim errors As List(Of ErrorMessage) = ErrorAnalyzer.GetErrorMessages(raw)

@@ -71,6 +71,15 @@ Public Class EditorTests
         form.menuUncomment.PerformClick()
         Assert.Equal(Code, text.Text)
         Assert.Equal({19, 18}, {text.Selection.Start, text.Selection.Length})
+        text.Text = vbTab & "int a = 1;" & vbCrLf & "    int b;"
+        text.CurrentPos = 15
+        form.menuComment.PerformClick()
+        Assert.Equal(15, text.CurrentPos)
+        text.CurrentPos = 11
+        form.menuComment.PerformClick()
+        Assert.Equal(vbTab & "// int a = 1;" & vbCrLf & "    // int b;", text.Text)
+        form.menuUncomment.PerformClick()
+        Assert.Equal(vbTab & "int a = 1;" & vbCrLf & "    // int b;", text.Text)
         CloseMain(form)
     End Sub
 

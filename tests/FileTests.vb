@@ -130,6 +130,9 @@ Public Class FileTests
         Assert.Equal("int a;", File.ReadAllText(a))
         Assert.False(form.IsDisposed)
         Assert.Equal("*main.cpp", Titles(form))
+        Answer("Yes", "Cancel")
+        form.menuClose.PerformClick()
+        Assert.Equal("*main.cpp", Titles(form))
         CloseMain(form)
     End Sub
 

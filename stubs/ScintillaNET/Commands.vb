@@ -143,11 +143,20 @@ Public Class Line
         End Set
     End Property
 
-    ''' <summary>The number of blanks (spaces and tabs) that start the line.</summary>
+    ''' <summary>The width in columns of the blanks that start the line: a tab reaches the next multiple of 8, Scintilla's default tab width.</summary>
     Public ReadOnly Property Indentation As Integer
         Get
-            Dim t As String = Text
-            Return t.Length - t.TrimStart(" "c, ControlChars.Tab).Length
+            Dim column As Integer = 0
+            For Each c As Char In Text
+                If c = " "c Then
+                    column += 1
+                ElseIf c = ControlChars.Tab Then
+                    column += 8 - column Mod 8
+                Else
+                    Exit For
+                End If
+            Next
+            Return column
         End Get
     End Property
 
