@@ -143,23 +143,6 @@ Public Class Line
         End Set
     End Property
 
-    ''' <summary>The width in columns of the blanks that start the line: a tab reaches the next multiple of 8, Scintilla's default tab width.</summary>
-    Public ReadOnly Property Indentation As Integer
-        Get
-            Dim column As Integer = 0
-            For Each c As Char In Text
-                If c = " "c Then
-                    column += 1
-                ElseIf c = ControlChars.Tab Then
-                    column += 8 - column Mod 8
-                Else
-                    Exit For
-                End If
-            Next
-            Return column
-        End Get
-    End Property
-
     ''' <summary>Where the selection, or the caret, starts on this line; -1 when it does not touch it.</summary>
     Public ReadOnly Property SelectionStartPosition As Integer
         Get
