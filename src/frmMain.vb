@@ -335,10 +335,7 @@ Public Class frmMain
                 Else
                     msg = "Save file """ & editor.fileName & """?"
                 End If
-                ' AbortRetryIgnore (2) Or OkCancel (1) gives 3, the YesNoCancel style, which is
-                ' why the cases below test Yes, No and Cancel. Information (64) only adds the
-                ' icon.
-                Select Case MsgBox(msg, MsgBoxStyle.AbortRetryIgnore Or MsgBoxStyle.Information Or MsgBoxStyle.OkCancel)
+                Select Case MsgBox(msg, MsgBoxStyle.YesNoCancel Or MsgBoxStyle.Information)
                     Case MsgBoxResult.Yes
                         menuSave_Click(Nothing, Nothing)
                         ' A cancelled save dialog or a failed write leaves the tab changed: it
