@@ -126,12 +126,11 @@ Public Class frmMain
             Next
             ' Paths that do not exist, including dropped folders, are skipped silently.
             If isOpened = False AndAlso File.Exists(Filename) Then
-                Dim foo As System.IO.FileInfo = New System.IO.FileInfo(Filename)
-                Dim rfn As String = foo.Name
+                Dim name As String = New System.IO.FileInfo(Filename).Name
 
-                tabToSelect = AddNewTab(rfn)
+                tabToSelect = AddNewTab(name)
                 CType(tabToSelect.Tag, frmEditor).txtCode.Text = System.IO.File.ReadAllText(Filename)
-                tabToSelect.Tag.fileName = rfn
+                tabToSelect.Tag.fileName = name
                 tabToSelect.Tag.fullFileName = Filename
                 ' Cleared once the text is in place, so a freshly loaded file starts as
                 ' unmodified.
@@ -163,10 +162,9 @@ Public Class frmMain
                 If sfd.ShowDialog = Windows.Forms.DialogResult.OK Then
                     Try
                         System.IO.File.WriteAllText(sfd.FileName, editor.txtCode.Text)
-                        Dim foo As System.IO.FileInfo = New System.IO.FileInfo(sfd.FileName)
-                        Dim rfn As String = foo.Name
-                        tcEditor.SelectedTab.Text = rfn
-                        editor.fileName = rfn
+                        Dim name As String = New System.IO.FileInfo(sfd.FileName).Name
+                        tcEditor.SelectedTab.Text = name
+                        editor.fileName = name
                         editor.fullFileName = sfd.FileName
                         editor.SetFileChange(False)
                     Catch ex As Exception
@@ -194,10 +192,9 @@ Public Class frmMain
                 ' As in Save, a failed write shows its message and leaves the tab untouched.
                 Try
                     System.IO.File.WriteAllText(sfd.FileName, editor.txtCode.Text)
-                    Dim foo As System.IO.FileInfo = New System.IO.FileInfo(sfd.FileName)
-                    Dim rfn As String = foo.Name
-                    tcEditor.SelectedTab.Text = rfn
-                    editor.fileName = rfn
+                    Dim name As String = New System.IO.FileInfo(sfd.FileName).Name
+                    tcEditor.SelectedTab.Text = name
+                    editor.fileName = name
                     editor.fullFileName = sfd.FileName
                     editor.isChanged = False
                 Catch ex As Exception
@@ -427,8 +424,6 @@ Public Class frmMain
         If tabManager.IsSelectedTabEditor Then
             Dim editor As frmEditor = tabManager.GetSelectedEditor
             lastCompiled = editor
-            Dim txtCode As ScintillaNET.Scintilla = editor.txtCode
-
 
             Dim fileName As String
             If editor.fullFileName = "" Then
@@ -443,10 +438,7 @@ Public Class frmMain
                 editor.SetFileChange(False)
             End If
 
-            File.WriteAllText(
-            fileName,
-            txtCode.Text
-            )
+            File.WriteAllText(fileName, editor.txtCode.Text)
 
             Dim c As New Compiler(Application.StartupPath & "\mingw\bin")
             ' The extension is swapped for .exe, e.g. C:\src\hello.cpp becomes C:\src\hello.exe.
