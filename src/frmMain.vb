@@ -548,10 +548,10 @@ Public Class frmMain
         If e.RowIndex < 0 Then
             Exit Sub
         End If
-        Dim row As ErrorMessage = dgvError.Rows(e.RowIndex).Tag
+        Dim em As ErrorMessage = dgvError.Rows(e.RowIndex).Tag
         ' Errors in the temp file belong to the unsaved tab built last. If that tab has since
         ' closed, lastCompiled is Nothing and the current tab stays selected.
-        If row.FullFilename.ToLower = (Application.StartupPath & "\temp\main.cpp").ToLower Then
+        If em.FullFilename.ToLower = (Application.StartupPath & "\temp\main.cpp").ToLower Then
 
             If lastCompiled IsNot Nothing Then
                 tcEditor.SelectedTab = lastCompiled.associateTab
@@ -562,10 +562,10 @@ Public Class frmMain
             ' An already open tab is matched case-insensitively. Only if none matches is the file
             ' opened from disk.
             For i As Integer = 0 To tcEditor.Controls.Count - 1
-                Dim rowFrm As frmEditor = tabManager.GetEditorAt(i)
-                If rowFrm IsNot Nothing Then
+                Dim editor As frmEditor = tabManager.GetEditorAt(i)
+                If editor IsNot Nothing Then
 
-                    If rowFrm.fullFileName.ToLower = row.FullFilename.ToLower Then
+                    If editor.fullFileName.ToLower = em.FullFilename.ToLower Then
                         tcEditor.SelectedTab = tcEditor.Controls(i)
                         success = True
                         Exit For
@@ -573,14 +573,14 @@ Public Class frmMain
                 End If
             Next
             If Not success Then
-                OpenFiles(New String() {row.FullFilename})
+                OpenFiles(New String() {em.FullFilename})
 
             End If
         End If
 
         Dim txtCode As ScintillaNET.Scintilla = tabManager.GetSelectedEditor().txtCode
-        If txtCode.Lines.Count >= row.Line Then
-            txtCode.CurrentPos = txtCode.Lines(row.Line - 1).StartPosition + (row.Col - 1)
+        If txtCode.Lines.Count >= em.Line Then
+            txtCode.CurrentPos = txtCode.Lines(em.Line - 1).StartPosition + (em.Col - 1)
 
         End If
         txtCode.Focus()
