@@ -18,7 +18,6 @@ Public Class RunProcess
     End Property
 
     Public Sub New(ByVal mingwPath As String, ByVal pParent As Form)
-        MyBase.New
         Parent = pParent
         _mingwPath = mingwPath
     End Sub
