@@ -12,8 +12,8 @@ Public Class Language
 
         ' Expects the root element to be the document's second child node, for example after the
         ' XML declaration.
-        Dim project As XmlNode = xml.ChildNodes(1)
-        For Each i As XmlNode In project
+        Dim root As XmlNode = xml.ChildNodes(1)
+        For Each i As XmlNode In root
             If i.Name = "phrases" Then
                 LoadPhrase(i)
             ElseIf i.Name = "setting" Then
@@ -54,7 +54,7 @@ Public Class Language
     Private Sub LoadPhrase(ByVal xml As XmlNode)
         For Each i As XmlNode In xml.ChildNodes
             ' Each child needs a "value" attribute. A repeated key keeps the last text.
-            mPhrase.Item(i.Attributes("value").Value.ToString()) = i.InnerText.ToString()
+            mPhrase.Item(i.Attributes("value").Value) = i.InnerText
         Next
     End Sub
 
