@@ -7,13 +7,13 @@ Public Class frmEditor
     Public fullFileName As String = ""
     Private lastMeasuredLineMargin As Integer = -1
 
-    Public Sub SetFileChange(ByVal bool As Boolean)
-        If bool Then
+    Public Sub SetFileChange(ByVal changed As Boolean)
+        If changed Then
             associateTab.Text = "*" & fileName
         Else
             associateTab.Text = fileName
         End If
-        isChanged = bool
+        isChanged = changed
     End Sub
 
     Private Sub UpdateLineColStatus()
