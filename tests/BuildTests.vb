@@ -1,4 +1,4 @@
-''' <summary>Jobs 9, 10 and 11: build with g++, run and stop, and the error list.</summary>
+''' <summary>Build with g++, run and stop, and the error list.</summary>
 Public Class BuildTests
     Private Const Broken As String = "int main()" & vbCrLf & "{" & vbCrLf & "    int a = b;" & vbCrLf & "    return c;" & vbCrLf & "}"
 

@@ -1,4 +1,4 @@
-''' <summary>Jobs 6, 7, 8 and 13: editing, find and replace, comments and the editor's feedback.</summary>
+''' <summary>Editing, find and replace, comments and the editor's feedback.</summary>
 Public Class EditorTests
     Private Const Code As String = "int main()" & vbCrLf & "{" & vbCrLf & "    int a;" & vbCrLf & "    int b;" & vbCrLf & "}"
 

@@ -2,7 +2,7 @@ Imports System.Collections.ObjectModel
 Imports GrayIris.Utilities.UI.Controls
 Imports Microsoft.VisualBasic.ApplicationServices
 
-''' <summary>Jobs 1 to 5 and 12: start, new files, open, save, close and the language packs.</summary>
+''' <summary>Start, new files, open, save, close and the language packs.</summary>
 Public Class FileTests
 
     <Fact>
